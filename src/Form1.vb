@@ -213,6 +213,9 @@ Public Class Form1
     End Sub
 
     Sub stprrmissions()
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then
+            Exit Sub
+        End If
         Dim strPath As String = "C:\Program Files\Unplugged"
         If wnvrsn.Text.ToString = "64".ToString Then
             strPath = "C:\Program Files (x86)\Unplugged"
@@ -335,7 +338,7 @@ Public Class Form1
 
     Sub Windowsstart()
         Dim regKey As Microsoft.Win32.RegistryKey
-        regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\Windows\\CurrentVersion\\Run", True)  'try
+        regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\Run", True)  'try
         If wnvrsn.Text = "32".ToString Then
             regKey.SetValue("Unplugged.exe", "C:\Program Files\Unplugged\Unplugged.exe")
         End If
