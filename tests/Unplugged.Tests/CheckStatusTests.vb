@@ -38,7 +38,7 @@ Public Class CheckStatusTests
         WaitFor(Function() second() < 17)
         Assert.False(OnUi(Function() warning.IsDisposed))
         Internet.Up = True
-        WaitFor(Function() OnUi(Function() warning.IsDisposed OrElse warning.voicebox.Text = "Internet connection restored"))
+        WaitFor(Function() OnUi(Function() warning.voicebox.Text = "Internet connection restored"))
         WaitFor(Function() OnUi(Function() warning.IsDisposed))
         Assert.Equal(Color.Green, OnUi(Function() form.BackColor))
     End Sub
