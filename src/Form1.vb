@@ -5,6 +5,7 @@ Imports System.Security.Cryptography
 Imports System.IO
 
 Public Class Form1
+    Private pageloaded As Boolean
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
@@ -110,6 +111,7 @@ Public Class Form1
     Private Sub Web1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles Web1.DocumentCompleted
 
         Dim dcti As String
+        pageloaded = True
         dcti = Web1.DocumentTitle
 
         If dcti.ToString = "Google".ToString Then
@@ -223,7 +225,7 @@ Public Class Form1
 
         Dim fi As New System.IO.DirectoryInfo(strPath.ToString)
         Dim ds As System.Security.AccessControl.DirectorySecurity = New System.Security.AccessControl.DirectorySecurity(strPath, System.Security.AccessControl.AccessControlSections.All)
-        ds.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule("Users", System.Security.AccessControl.FileSystemRights.FullControl, (System.Security.AccessControl.InheritanceFlags.ContainerInherit Or System.Security.AccessControl.InheritanceFlags.ObjectInherit), System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
+        ds.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule("Users", System.Security.AccessControl.FileSystemRights.CreateFiles, System.Security.AccessControl.InheritanceFlags.None, System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
         fi.SetAccessControl(ds)
 
     End Sub
@@ -421,10 +423,14 @@ Public Class Form1
 
         Dim currentpage As String
         Button1.Enabled = False
-        Thread.Sleep(1500)
 
         currentpage = Web1.Document.Url.ToString
+        pageloaded = False
         Web1.Navigate("google.com")
+        Do Until pageloaded
+            Application.DoEvents()
+            Thread.Sleep(50)
+        Loop
 
         If Web1.Document.Title.ToString = "Google".ToString Then
             MsgBox("Internet connection confirmed!", MsgBoxStyle.Exclamation)

@@ -1,13 +1,15 @@
 // Stand-in for a browser engine, not a browser: Mono's WebBrowser control loads this plug-in (assembly
 // mono-webkit, class Mono.WebKit.WebBrowser) when MONO_BROWSER_ENGINE=webkit. It renders nothing. A page
-// load fetches the page over HTTP with the framework's WebRequest (so the proxy settings apply), keeps
-// its <title> and raises the load events before it returns. Every other member does nothing or answers
-// empty. It is C#, not Visual Basic, because Visual Basic cannot declare IWebBrowser.CreateNewWindow,
-// an event whose delegate returns a value (error BC31084).
+// load fetches the page over HTTP with the framework's WebRequest (so the proxy settings apply) and keeps
+// its <title>. As in a browser, a navigation returns at once and its load events come later, on the
+// control's thread. Every other member does nothing or answers empty. It is C#, not Visual Basic, because
+// Visual Basic cannot declare IWebBrowser.CreateNewWindow, an event whose delegate returns a value
+// (error BC31084).
 using System;
 using System.IO;
 using System.Net;
 using System.Text.RegularExpressions;
+using System.Threading;
 using Mono.WebBrowser;
 using Mono.WebBrowser.DOM;
 
@@ -19,42 +21,69 @@ namespace Mono.WebKit
         public const string CannotShowTitle = "The page could not be shown";
 
         Page page;
+        System.Windows.Forms.WebBrowser control;
+        string current;
+        int loads;
+        bool loading;
 
         public bool Load(IntPtr handle, int width, int height)
         {
-            var control = (System.Windows.Forms.WebBrowser)System.Windows.Forms.Control.FromHandle(handle);
+            control = (System.Windows.Forms.WebBrowser)System.Windows.Forms.Control.FromHandle(handle);
             // Mono's DocumentTitle answers "" until the control's Document has been read after a load.
             // This handler is added before the form's own, so they and later readers see the title.
             control.DocumentCompleted += (sender, e) => { var document = control.Document; };
             return true;
         }
 
-        /// <summary>Loads the page; one that cannot be fetched finishes as an error page.</summary>
+        /// <summary>
+        /// Starts loading the page and returns. The page is fetched on a worker thread; its load then
+        /// starts and finishes on the control's thread, unless a later navigation has replaced it. A page
+        /// that cannot be fetched finishes as an error page.
+        /// </summary>
         public void Go(string url)
         {
             if (!url.Contains("://")) url = "http://" + url;
-            url = new Uri(url).AbsoluteUri;
-            LoadStarted?.Invoke(this, new LoadStartedEventArgs(url, ""));
-            string title = CannotShowTitle;
-            try
+            url = current = new Uri(url).AbsoluteUri;
+            int load = ++loads;
+            loading = true;
+            ThreadPool.QueueUserWorkItem(state =>
             {
-                using (WebResponse response = WebRequest.Create(url).GetResponse())
-                using (var reader = new StreamReader(response.GetResponseStream()))
+                string title = CannotShowTitle, address = url;
+                try
                 {
-                    Match found = Regex.Match(reader.ReadToEnd(), "<title[^>]*>(.*?)</title>", RegexOptions.IgnoreCase | RegexOptions.Singleline);
-                    title = WebUtility.HtmlDecode(found.Groups[1].Value).Trim();
-                    url = response.ResponseUri.AbsoluteUri;
+                    using (WebResponse response = WebRequest.Create(url).GetResponse())
+                    using (var reader = new StreamReader(response.GetResponseStream()))
+                    {
+                        Match found = Regex.Match(reader.ReadToEnd(), "<title[^>]*>(.*?)</title>", RegexOptions.IgnoreCase | RegexOptions.Singleline);
+                        title = WebUtility.HtmlDecode(found.Groups[1].Value).Trim();
+                        address = response.ResponseUri.AbsoluteUri;
+                    }
                 }
-            }
-            catch (WebException) { }
-            page = new Page(url, title);
-            LoadCommited?.Invoke(this, new LoadCommitedEventArgs(url));
-            LoadFinished?.Invoke(this, new LoadFinishedEventArgs(url));
+                catch (System.Exception) { }
+                try { control.BeginInvoke((Action)(() => { if (load == loads) Show(new Page(address, title)); })); }
+                catch (InvalidOperationException) { } // the control is gone
+            });
+        }
+
+        void Show(Page shown)
+        {
+            loading = false;
+            LoadStarted?.Invoke(this, new LoadStartedEventArgs(shown.Url, ""));
+            page = shown;
+            LoadCommited?.Invoke(this, new LoadCommitedEventArgs(shown.Url));
+            LoadFinished?.Invoke(this, new LoadFinishedEventArgs(shown.Url));
         }
 
         public void Go(string url, LoadFlags flags) => Go(url);
-        public void Reload() { if (page != null) Go(page.Url); }
-        public void Reload(ReloadOption option) => Reload();
+        public void Reload() { if (current != null) Go(current); }
+
+        /// <summary>A plain reload shows the page held, as from a cache, unless a load is under way.</summary>
+        public void Reload(ReloadOption option)
+        {
+            if (option == ReloadOption.None && !loading && page != null) Show(page);
+            else Reload();
+        }
+
         public INavigation Navigation => this;
         public IDocument Document => page;
         public event LoadStartedEventHandler LoadStarted;

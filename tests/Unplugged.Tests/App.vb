@@ -34,6 +34,7 @@ Public Module App
         ui.Start()
         StartMessage = Answer("OK")
         main = WaitFor(Function() Application.OpenForms.OfType(Of Form1)().FirstOrDefault())
+        WaitFor(Function() OnUi(Function() main.Web1.ReadyState = WebBrowserReadyState.Complete))
         Try
             StartedInTray = WaitFor(Function() OnUi(Function() main.WindowState = FormWindowState.Minimized AndAlso Not main.Visible), 10)
         Catch ex As TimeoutException

@@ -1,5 +1,10 @@
 Public Class CheckStatusTests
 
+    ''' <summary>Check Status is clicked in the open window, as a user opens it from the tray.</summary>
+    Public Sub New()
+        OnUi(Sub() MainForm.Show())
+    End Sub
+
     Private Shared Function OpenWarning() As Warning
         Return OnUi(Function() Application.OpenForms.OfType(Of Warning)().FirstOrDefault())
     End Function
@@ -8,10 +13,13 @@ Public Class CheckStatusTests
     Public Sub WithTheConnectionUpItSaysConfirmedAndTurnsGreen()
         Dim form = MainForm
         Internet.Up = True
+        Dim busy = Diagnostics.Stopwatch.StartNew()
         Post(Sub() form.Button1.PerformClick())
+        OnUi(Sub() busy.Stop())
         Assert.Equal("Internet connection confirmed!", Answer("OK"))
         Assert.Equal(Color.Green, OnUi(Function() form.BackColor))
         Assert.Null(OpenWarning())
+        Assert.InRange(busy.ElapsedMilliseconds, 0, 1000)
     End Sub
 
     <Fact>
@@ -52,12 +60,11 @@ Public Class CheckStatusTests
                  form.StartToolStripMenuItem1.PerformClick()
              End Sub)
         Assert.Equal("Internet connection confirmed!", Answer("OK"))
-        Dim counter = OnUi(Function()
-                               form.usrTimer.Enabled = False
-                               form.timeTextBox.Text = "30"
-                               Return form.usrTxt.Text
-                           End Function)
-        Assert.Equal("0", counter)
+        WaitFor(Function() OnUi(Function() form.usrTxt.Text = "0"))
+        OnUi(Sub()
+                 form.usrTimer.Enabled = False
+                 form.timeTextBox.Text = "30"
+             End Sub)
     End Sub
 End Class
 
