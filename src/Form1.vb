@@ -110,11 +110,9 @@ Public Class Form1
 
     Private Sub Web1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles Web1.DocumentCompleted
 
-        Dim dcti As String
         pageloaded = True
-        dcti = Web1.DocumentTitle
 
-        If dcti.ToString = "Google".ToString Then
+        If Web1.DocumentTitle = "Google" Then
             Me.BackColor = Color.Green
         End If
 
@@ -219,11 +217,11 @@ Public Class Form1
             Exit Sub
         End If
         Dim strPath As String = "C:\Program Files\Unplugged"
-        If wnvrsn.Text.ToString = "64".ToString Then
+        If wnvrsn.Text = "64" Then
             strPath = "C:\Program Files (x86)\Unplugged"
         End If
 
-        Dim fi As New System.IO.DirectoryInfo(strPath.ToString)
+        Dim fi As New System.IO.DirectoryInfo(strPath)
         Dim ds As System.Security.AccessControl.DirectorySecurity = New System.Security.AccessControl.DirectorySecurity(strPath, System.Security.AccessControl.AccessControlSections.All)
         ds.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule("Users", System.Security.AccessControl.FileSystemRights.CreateFiles, System.Security.AccessControl.InheritanceFlags.None, System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
         fi.SetAccessControl(ds)
@@ -231,12 +229,10 @@ Public Class Form1
     End Sub
 
     Sub wndwtest()
-        Dim pth As String
-        pth = Application.StartupPath.ToString
-        If pth.ToString.Contains("x86").ToString = True Then
-            wnvrsn.Text = "64".ToString
+        If Application.StartupPath.Contains("x86") Then
+            wnvrsn.Text = "64"
         Else
-            wnvrsn.Text = "32".ToString
+            wnvrsn.Text = "32"
         End If
     End Sub
 
@@ -341,10 +337,10 @@ Public Class Form1
     Sub Windowsstart()
         Dim regKey As Microsoft.Win32.RegistryKey
         regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\Run", True)  'try
-        If wnvrsn.Text = "32".ToString Then
+        If wnvrsn.Text = "32" Then
             regKey.SetValue("Unplugged.exe", "C:\Program Files\Unplugged\Unplugged.exe")
         End If
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
             regKey.SetValue("Unplugged.exe", "C:\Program Files (x86)\Unplugged\Unplugged.exe")
         End If
         regKey.Close()
@@ -399,24 +395,19 @@ Public Class Form1
         tmValue = usrTxt.Text
         tmRefresh = timeTextBox.Text
 
-        If timeTextBox.Text.ToString = "1" Then
+        If timeTextBox.Text = "1" Then
             Button1.PerformClick()
         End If
 
-        If tmValue.ToString = tmRefresh.ToString Then
+        If tmValue = tmRefresh Then
             Button1.PerformClick()
-            usrTxt.Text = "0".ToString
+            usrTxt.Text = "0"
         End If
 
     End Sub
 
     Private Sub usrTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles usrTimer.Tick
-        Dim same As String
-        Dim samer As Integer
-        same = usrTxt.Text
-        samer = CInt(same)
-        samer = samer + 1
-        usrTxt.Text = samer
+        usrTxt.Text = CInt(usrTxt.Text) + 1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -432,11 +423,11 @@ Public Class Form1
             Thread.Sleep(50)
         Loop
 
-        If Web1.Document.Title.ToString = "Google".ToString Then
+        If Web1.Document.Title = "Google" Then
             MsgBox("Internet connection confirmed!", MsgBoxStyle.Exclamation)
         End If
 
-        If Web1.Document.Title.ToString <> "Google".ToString Then
+        If Web1.Document.Title <> "Google" Then
             Me.BackColor = Color.Red
             Dim ww1 As New Warning
             ww1.Show()
