@@ -20,18 +20,18 @@ Public Class Warning
     ''' repeating the same message still raises TextChanged. Only the first installed voice speaks.
     ''' </summary>
     Private Sub voicebox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles voicebox.TextChanged
-        Dim spokentext As New SpVoice
+        Dim speaker As New SpVoice
         Dim v As SpObjectToken
-        Dim countaa As Integer = 1
+        Dim voicenumber As Integer = 1
 
-        For Each v In (spokentext.GetVoices("", "")) 'changes all voice types
-            spokentext.Voice = v 'Setting the speak voice to a specific value
-            If countaa = 1 Then
-                spokentext.Speak(voicebox.Text.ToString)
+        For Each v In speaker.GetVoices("", "") 'changes all voice types
+            speaker.Voice = v 'Setting the speak voice to a specific value
+            If voicenumber = 1 Then
+                speaker.Speak(voicebox.Text)
             End If
-            countaa = countaa + 1
+            voicenumber = voicenumber + 1
         Next
-        spokentext = Nothing
+        speaker = Nothing
 
     End Sub
 
@@ -41,10 +41,7 @@ Public Class Warning
 
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim strTemp As String = txtTime.Text
-        Dim intTemp As Integer = CInt(strTemp)
-        Dim intAdd As Integer = intTemp + 1
-        txtTime.Text = intAdd
+        txtTime.Text = CInt(txtTime.Text) + 1
     End Sub
 
     ''' <summary>
@@ -54,26 +51,25 @@ Public Class Warning
     ''' </summary>
     Private Sub txtTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTime.TextChanged
 
-        Dim strTemp As String = txtTime.Text
-        Dim intTemp As Integer = CInt(strTemp)
-        If intTemp = 1 And Form1.BackColor = Color.Red Then
+        Dim seconds As Integer = CInt(txtTime.Text)
+        If seconds = 1 And Form1.BackColor = Color.Red Then
             voicebox.Text = ""
             voicebox.Text = "Warning. This is to notify you that your internet connection is not enabled. "
         End If
-        If intTemp = 7 Then
+        If seconds = 7 Then
             Form1.Web1.Navigate("http://google.com")
         End If
-        If intTemp = 12 And Form1.Web1.DocumentTitle = "Google" Then
+        If seconds = 12 And Form1.Web1.DocumentTitle = "Google" Then
 
 
             voicebox.Text = ""
             voicebox.Text = "Internet connection restored"
         End If
-        If intTemp = 17 And Form1.Web1.DocumentTitle = "Google" Then
+        If seconds = 17 And Form1.Web1.DocumentTitle = "Google" Then
             Me.Close()
         End If
-        If intTemp = 18 Then
-            txtTime.Text = "0".ToString
+        If seconds = 18 Then
+            txtTime.Text = "0"
         End If
     End Sub
 
