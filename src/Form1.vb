@@ -206,13 +206,13 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        wndwtest()
-        stprrmissions()
+        testwindowsversion()
+        setpermissions()
         MsgBox("To open Unplugged click the system tray icon")
 
     End Sub
 
-    Sub stprrmissions()
+    Sub setpermissions()
         If Environment.OSVersion.Platform <> PlatformID.Win32NT Then
             Exit Sub
         End If
@@ -228,7 +228,7 @@ Public Class Form1
 
     End Sub
 
-    Sub wndwtest()
+    Sub testwindowsversion()
         If Application.StartupPath.Contains("x86") Then
             wnvrsn.Text = "64"
         Else
@@ -429,8 +429,8 @@ Public Class Form1
 
         If Web1.Document.Title <> "Google" Then
             Me.BackColor = Color.Red
-            Dim ww1 As New Warning
-            ww1.Show()
+            Dim warningwindow As New Warning
+            warningwindow.Show()
             Button1.Enabled = True
         End If
         Button1.Enabled = True
